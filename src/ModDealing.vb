@@ -8,7 +8,7 @@ Module ModDealing
         Table.ImgSuits.Image = My.Resources.QuestionTrumps
         Table.LblSuit.Text = "Current Suit:"
 
-        ' GameStarted is False only before the first deal, so points are cleared only then. Both
+        ' GameStarted is False only before a new game's first deal, so points are cleared only then. Both
         ' branches return every card to the deck.
         If GameStarted = False Then
             'this is just before we start to play, so everything must me reset
@@ -277,7 +277,7 @@ Module ModDealing
         Dim pl4 As Short
         Dim numpackets, dealnum As Byte
 
-        ' This runs while GameStarted is still False on the first deal, so scores reset only then;
+        ' This runs while GameStarted is still False on a new game's first deal, so scores reset only then;
         ' later deals keep Points.
         ClearBeforeDeal()
         GetDealer()
@@ -438,10 +438,10 @@ Module ModDealing
                 WriteInfo(CurrentPlayer, " is playing a card.")
                 TakeTurn(CurrentPlayer)
             Else
-                ' The first card that CanPlayerPlay accepts is enough to stop here, which leaves
-                ' the turn waiting for a click.
+                ' The first card in South's hand that CanPlayerPlay accepts is enough to stop here,
+                ' which leaves the turn waiting for a click.
                 For i = 1 To 52
-                    If CanPlayerPlay(i) Then
+                    If Cards(i).Position = Players.South AndAlso CanPlayerPlay(i) Then
                         Table.LblInfo.Text = My.Settings.PName & " click a card to play."
                         Exit Sub
                     End If

@@ -207,7 +207,8 @@ Public Class Table
         If GameStarted = True Then
             Select Case MessageBox.Show(My.Settings.PName & " you are in the middle of a game of Agony are you sure you wish to start a new one?", "New Game?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 Case Windows.Forms.DialogResult.Yes
-                    DealCards()
+                    ' A new game starts from 0 points: the deal below clears the totals.
+                    GameStarted = False
                 Case Windows.Forms.DialogResult.No
                     Exit Sub
             End Select

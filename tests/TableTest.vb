@@ -30,6 +30,9 @@ Public MustInherit Class TableTest
             Saved(Name) = Settings(Name)
         Next
         Settings.Speed = 0
+        Seen.Clear()
+        Answers.Clear()
+        OnTick = Nothing
         GameStarted = False
         Agony.My.MyProject.Forms.Table = Nothing
         Game = Agony.My.MyProject.Forms.Table
@@ -95,6 +98,7 @@ Public MustInherit Class TableTest
         CurrentSuit = Cards(Discard).TheSuit
         CurrentPlayer = Players.South
         GameStarted = True
+        Array.Clear(Points, 0, Points.Length)
         A7Played = False
         A8Played = False
         A9Played = False
