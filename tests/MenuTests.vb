@@ -1,0 +1,63 @@
+Public Class MenuTests
+    Inherits TableTest
+
+    <Test>
+    Public Sub ChangeNamesSavesTheTypedNameAndShowsItOnTheSeat()
+        Dim Items = {(Game.EnterYourNameToolStripMenuItem, "PName", Game.LblSname), (Game.EnterWestNameToolStripMenuItem, "Wname", Game.lblWname),
+                     (Game.EnterNorthNameToolStripMenuItem, "NName", Game.LbNName), (Game.EnterSouthNameToolStripMenuItem, "Ename", Game.LblEName)}
+        For Each Item In Items
+            Answers.Enqueue({"Yes"})
+            Answers.Enqueue({"OK", "Zed " & Item.Item2})
+            Item.Item1.PerformClick()
+            Assert.That(Item.Item3.Text, Iz.EqualTo("Zed " & Item.Item2))
+        Next
+        Answers.Enqueue({"No"})
+        Game.EnterYourNameToolStripMenuItem.PerformClick()
+        Settings.Reload()
+        Assert.That({Settings.PName, Settings.Wname, Settings.NName, Settings.Ename}, Iz.EqualTo({"Zed PName", "Zed Wname", "Zed NName", "Zed Ename"}))
+        Assert.That(Answers, Iz.Empty)
+    End Sub
+
+    <Test>
+    Public Sub NumberWonLostNamesEachSeatWithItsWins()
+        Settings.NGWS = 1 : Settings.NGWW = 2 : Settings.NGWN = 3 : Settings.NGWE = 4
+        Game.NumberWonLostToolStripMenuItem.PerformClick()
+        Assert.That(Seen, Has.Some.StartsWith("Number of games won by each player: " & Settings.PName & " you have won 1 " & Settings.Wname & " has won 2 " & Settings.NName & " has won 3 " & Settings.Ename & " has won 4"))
+    End Sub
+
+    <Test>
+    Public Sub DeleteStatisticsClearsTheWinsOnlyOnYes()
+        Settings.NGWS = 1 : Settings.NGWW = 2 : Settings.NGWN = 3 : Settings.NGWE = 4
+        Answers.Enqueue({"No"})
+        Game.DeleteStatisticsToolStripMenuItem.PerformClick()
+        Assert.That({Settings.NGWS, Settings.NGWW, Settings.NGWN, Settings.NGWE}, Iz.EqualTo({1, 2, 3, 4}))
+        Answers.Enqueue({"Yes"})
+        Game.DeleteStatisticsToolStripMenuItem.PerformClick()
+        Settings.Reload()
+        Assert.That({Settings.NGWS, Settings.NGWW, Settings.NGWN, Settings.NGWE}, Iz.All.EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub HelpShowsTheRulesAndCloses()
+        Answers.Enqueue({"Close"})
+        Game.AgonyHelpToolStripMenuItem.PerformClick()
+        Assert.That(Seen, Has.Some.StartsWith("Agony Help: ").And.Contains("seven cards"))
+        Assert.That(Answers, Iz.Empty)
+    End Sub
+
+    <Test>
+    Public Sub AboutShowsTheProductAndVersion()
+        Answers.Enqueue({"OK"})
+        Game.AboutToolStripMenuItem1.PerformClick()
+        Assert.That(Seen, Has.Some.StartsWith("About Agony: ").And.Contains("Version " & GetType(Agony.Table).Assembly.GetName().Version.ToString()).And.EndsWith(" Agony"))
+        Assert.That(Answers, Iz.Empty)
+    End Sub
+
+    <Test>
+    Public Sub ExitAnsweredNoKeepsTheTableOpen()
+        Answers.Enqueue({"No"})
+        Game.ExitToolStripMenuItem1.PerformClick()
+        Assert.That(Seen, Has.Some.Contains("are you sure you want to leave the game?"))
+        Assert.That(Game.Visible And Not Game.IsDisposed)
+    End Sub
+End Class
