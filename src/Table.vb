@@ -63,6 +63,9 @@ Public Class Table
     End Sub
     Private Sub card_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim TheCardvar As Integer
+        ' Under Mono the clicked card holds the mouse capture until this handler returns, so the
+        ' suit panel that DealwithAces waits on would get no clicks: release it first.
+        sender.Capture = False
         If GameStarted = False Then Exit Sub
 
 

@@ -109,15 +109,19 @@ Public Class PlayTests
         Dim Ace As Integer = CardOf(V.Ace, S.Clubs)
         SetHands(FiveOfHearts, {Ace, CardOf(V.King, S.Spades)}, {CardOf(V.Three, S.Spades), CardOf(V.Two, S.Hearts)},
                  {CardOf(V.Four, S.Spades), CardOf(V.Two, S.Clubs)}, {CardOf(V.Ten, S.Spades), CardOf(V.Two, S.Diamonds)})
-        Dim Named As Suits = Suits.NoSuit
+        Dim Named As Suits = Suits.NoSuit, Held As Boolean = True
         OnTick = Sub()
                      If Game.GBSuits.Visible Then
+                         Held = TheCards(Ace).Capture
                          Game.RadioButton4.Checked = True
                          Game.BtnOK.PerformClick()
                          Named = CurrentSuit
                      End If
                  End Sub
+        ' A real press on the card gives it the mouse capture, and the panel takes no clicks while it holds it.
+        TheCards(Ace).Capture = True
         ClickCard(Ace)
+        Assert.That(Held, Iz.False)
         Assert.That(Named, Iz.EqualTo(Suits.Spades))
         Assert.That(Game.GBSuits.Visible, Iz.False)
         Assert.That(Cards(Ace).Position, Iz.EqualTo(Players.InDiscard))
