@@ -19,6 +19,19 @@ Public Class MenuTests
     End Sub
 
     <Test>
+    Public Sub SavingOneNameKeepsTheOtherSeatsAtTheirDefaults()
+        ' Under Mono the settings file is where its own provider puts it, not where OpenExeConfiguration says.
+        Dim Provider As Type = GetType(Configuration.ApplicationSettingsBase).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider")
+        IO.File.Delete(CStr(Provider.GetProperty("UserLocalFullPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)))
+        Settings.Reload()
+        Answers.Enqueue({"Yes"})
+        Answers.Enqueue({"OK", "Ann"})
+        Game.EnterYourNameToolStripMenuItem.PerformClick()
+        Settings.Reload()
+        Assert.That({Settings.PName, Settings.Wname, Settings.NName, Settings.Ename}, Iz.EqualTo({"Ann", "West", "North", "East"}))
+    End Sub
+
+    <Test>
     Public Sub NumberWonLostNamesEachSeatWithItsWins()
         Settings.NGWS = 1 : Settings.NGWW = 2 : Settings.NGWN = 3 : Settings.NGWE = 4
         Game.NumberWonLostToolStripMenuItem.PerformClick()

@@ -16,6 +16,15 @@ Namespace My
             End Get
         End Property
 
+        ' Mono writes out only the values set in this session, and one still at its default would be
+        ' saved empty, so each user setting is given its own value before the save.
+        Public Overrides Sub Save()
+            For Each Setting As Global.System.Configuration.SettingsProperty In Me.Properties
+                If Setting.Attributes.Contains(GetType(Global.System.Configuration.UserScopedSettingAttribute)) Then Me(Setting.Name) = Me(Setting.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("Player")> _
