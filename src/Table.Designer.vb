@@ -571,7 +571,7 @@ Partial Class Table
         'Table
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 14.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(634, 561)
         Me.Controls.Add(Me.LblPlayedNorth)
         Me.Controls.Add(Me.LblPlayedSouth)

@@ -29,6 +29,7 @@ Public Class PlayTests
         Assert.That(CurrentPlayer, Iz.EqualTo(Players.South))
         Assert.That(TheCards(DiscardCard).Image, Iz.SameAs(Cards(DiscardCard).CardImage))
         Assert.That(Game.LblDeck.Text, Iz.EqualTo("Stock: " & Count(Players.TheDeck)))
+        Assert.That(Game.LblInfo.Bottom, Iz.AtMost(Enumerable.Range(1, 52).Where(Function(I) Cards(I).Position = Players.South).Min(Function(I) TheCards(I).Top)))
     End Sub
 
     <Test>
