@@ -400,22 +400,22 @@ Module ModDealing
             ' An eight as first discard skips the seat that would have started, and the played
             ' label names that skipped seat.
             If Cards(DiscardCard).Value = ValueForPlaying.Eight Then
-                If CurrentPlayer = Players.East Then
+                If Dealer = Players.East Then
                     Table.LblInfo.Text = My.Settings.PName & " you  miss a turn - 8 played."
                     Table.LblPlayedSouth.Text = "Missed turn"
                     CurrentPlayer = Players.West
                     PauseIt()
-                ElseIf CurrentPlayer = Players.North Then
+                ElseIf Dealer = Players.North Then
                     Table.LblInfo.Text = " 8 played - " & My.Settings.Ename & " misses turn."
                     Table.LblPlayedEast.Text = "Missed turn"
                     CurrentPlayer = Players.South
                     PauseIt()
-                ElseIf CurrentPlayer = Players.West Then
+                ElseIf Dealer = Players.West Then
                     Table.LblInfo.Text = " 8 played - " & My.Settings.NName & " misses turn."
                     Table.LblPlayedNorth.Text = "Missed turn"
                     CurrentPlayer = Players.East
                     PauseIt()
-                ElseIf CurrentPlayer = Players.South Then
+                ElseIf Dealer = Players.South Then
                     Table.LblInfo.Text = " 8 played " & My.Settings.Wname & " misses turn."
                     Table.LblPlayedWest.Text = "Missed turn"
                     CurrentPlayer = Players.North

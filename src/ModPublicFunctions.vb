@@ -19,8 +19,8 @@ Module ModPublicFunctions
    Sub GetDealer()
       ' Dealer for the game is determined randomly each game
       Randomize()
-      ' Int(Rnd() * 4) gives 0 to 3. A value equal to TheDeck is replaced by West.
-      ModSetUpVars.Dealer = Int(Rnd() * 4)
+      ' Int(Rnd() * 4) + 1 gives 1 to 4, one of the four seats. A value equal to TheDeck is replaced by West.
+      ModSetUpVars.Dealer = Int(Rnd() * 4) + 1
       If ModSetUpVars.Dealer = ModSetUpVars.Players.TheDeck Then ModSetUpVars.Dealer = ModSetUpVars.Players.West
    End Sub
 
@@ -293,6 +293,7 @@ Module ModPublicFunctions
          ModSetUpVars.CurrentSuit = GetBiggestSuit(ModSetUpVars.CurrentPlayer)
          AnnounceSuit()
       Else
+         Table.LblInfo.Text = My.Settings.PName & " choose your trumps bottom right."
          Table.GBSuits.Visible = True
          ModSetUpVars.ActionCompleted = False
          ' DoEvents keeps the form handling clicks while waiting. Nothing in this loop sets
@@ -301,7 +302,6 @@ Module ModPublicFunctions
             Application.DoEvents()      ' Wait for user action to continue program
          Loop While Not ModSetUpVars.ActionCompleted
 
-         Table.LblInfo.Text = My.Settings.PName & " choose your trumps bottom right."
       End If
 
    End Sub

@@ -170,13 +170,14 @@ Partial Class Table
         Me.ViewCardsPlayedToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NumberWonLostToolStripMenuItem, Me.DeleteStatisticsToolStripMenuItem})
         Me.ViewCardsPlayedToolStripMenuItem.Name = "ViewCardsPlayedToolStripMenuItem"
         Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeyDisplayString = "F4"
-        Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F2
+        Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
         Me.ViewCardsPlayedToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
         Me.ViewCardsPlayedToolStripMenuItem.Text = "Game Statistics"
         '
         'NumberWonLostToolStripMenuItem
         '
         Me.NumberWonLostToolStripMenuItem.Name = "NumberWonLostToolStripMenuItem"
+        Me.NumberWonLostToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
         Me.NumberWonLostToolStripMenuItem.Size = New System.Drawing.Size(171, 22)
         Me.NumberWonLostToolStripMenuItem.Text = "Number Won Lost"
         '

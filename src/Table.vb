@@ -4,6 +4,7 @@ Public Class Table
         Dim g As Graphics = e.Graphics
         Dim lgBrush1 As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(0, 0), New Point(Me.Width, 23), Color.DarkOliveGreen, Color.Aquamarine)
         g.FillRectangle(lgBrush1, Me.ClientRectangle)
+        lgBrush1.Dispose()
     End Sub
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
         Select Case MessageBox.Show(My.Settings.PName & " are you sure you want to leave the game?", "AGONY ", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -19,7 +20,8 @@ Public Class Table
         If GameStarted = True Then
             Select Case MessageBox.Show(My.Settings.PName & " you are in the middle of a game of Agony are you sure you wish to start a new one?", "New Game?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 Case Windows.Forms.DialogResult.Yes
-                    DealCards()
+                    ' A new game starts from 0 points: the deal below clears the totals.
+                    GameStarted = False
                 Case Windows.Forms.DialogResult.No
                     Exit Sub
             End Select
@@ -112,9 +114,9 @@ Public Class Table
         SortPlacePack()
 
         PlayShuffle()
-        ' Rnd with a positive argument returns the next number in [0, 1), so this conversion
-        ' rounds to 0 or 1 only.
-        Dealer = CType(Rnd(3), Players)
+        ' Rnd with a positive argument returns the next number in [0, 1), so this gives 1 to 4,
+        ' one of the four seats.
+        Dealer = CType(Int(Rnd(3) * 4) + 1, Players)
         ' The dealer is never left as TheDeck; that value becomes West.
         If Dealer = Players.TheDeck Then Dealer = Players.West
         DelayMS = My.Settings.Speed

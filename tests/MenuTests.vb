@@ -34,8 +34,14 @@ Public Class MenuTests
     <Test>
     Public Sub NumberWonLostNamesEachSeatWithItsWins()
         Settings.NGWS = 1 : Settings.NGWW = 2 : Settings.NGWN = 3 : Settings.NGWE = 4
+        Dim Wins As String = "Number of games won by each player: " & Settings.PName & " you have won 1 " & Settings.Wname & " has won 2 " & Settings.NName & " has won 3 " & Settings.Ename & " has won 4"
         Game.NumberWonLostToolStripMenuItem.PerformClick()
-        Assert.That(Seen, Has.Some.StartsWith("Number of games won by each player: " & Settings.PName & " you have won 1 " & Settings.Wname & " has won 2 " & Settings.NName & " has won 3 " & Settings.Ename & " has won 4"))
+        Assert.That(Seen, Has.Some.StartsWith(Wins))
+        ' The Game Statistics key, F4, shows them too.
+        Seen.Clear()
+        Dim KeyDown As Message = Message.Create(Game.Handle, &H100, New IntPtr(Keys.F4), IntPtr.Zero)
+        Assert.That(Game.PreProcessMessage(KeyDown))
+        Assert.That(Seen, Has.Some.StartsWith(Wins))
     End Sub
 
     <Test>

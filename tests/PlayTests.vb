@@ -77,6 +77,24 @@ Public Class PlayTests
 
     <Test>
     Public Sub AnEightSkipsTheNextSeat()
+        ' An eight turned up at the deal skips the seat after the dealer: the deal's discard is swapped for its suit's eight.
+        Dim Labels As Label() = {Game.LblPlayedSouth, Game.LblPlayedWest, Game.LblPlayedNorth, Game.LblPlayedEast}
+        Dim Turned As Boolean, Missed As Label = Nothing, NextUp As Players
+        OnTick = Sub()
+                     If Not Turned AndAlso DiscardCard > 0 AndAlso Cards(DiscardCard).Position = Players.InDiscard Then
+                         Dim Eight As Integer = CardOf(V.Eight, Cards(DiscardCard).TheSuit)
+                         Cards(DiscardCard).Position = Cards(Eight).Position
+                         Cards(Eight).Position = Players.InDiscard
+                         DiscardCard = Eight
+                         Turned = True
+                     End If
+                     If Missed Is Nothing Then Missed = Labels.FirstOrDefault(Function(L) L.Text = "Missed turn") : NextUp = CurrentPlayer
+                 End Sub
+        Game.NewGameToolStripMenuItem1.PerformClick()
+        OnTick()
+        Assert.That(Missed, Iz.SameAs(Labels(Dealer Mod 4)))
+        Assert.That(NextUp, Iz.EqualTo(CType((Dealer + 1) Mod 4 + 1, Players)))
+
         SetHands(FiveOfHearts, {CardOf(V.Eight, S.Hearts), CardOf(V.King, S.Spades)}, West, North, East)
         ClickCard(CardOf(V.Eight, S.Hearts))
         Assert.That(Game.LblPlayedWest.Text, Iz.EqualTo(" Missed turn"))
