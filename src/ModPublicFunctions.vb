@@ -19,7 +19,8 @@ Module ModPublicFunctions
    Sub GetDealer()
       ' Dealer for the game is determined randomly each game
       Randomize()
-      ' Int(Rnd() * 4) + 1 gives 1 to 4, one of the four seats. A value equal to TheDeck is replaced by West.
+      ' Int(Rnd() * 4) + 1 gives 1 to 4, one of the four seats. A value equal to TheDeck is
+      ' replaced by West.
       ModSetUpVars.Dealer = Int(Rnd() * 4) + 1
       If ModSetUpVars.Dealer = ModSetUpVars.Players.TheDeck Then ModSetUpVars.Dealer = ModSetUpVars.Players.West
    End Sub
