@@ -5,12 +5,12 @@ Module ModPublicFunctions
       With Table
          ' Each total is shown against the 100-point limit that ends the game.
          Table.TSPlayersPoints.Text = My.Settings.PName & " points " & ModSetUpVars.Points(ModSetUpVars.Players.South) & "/" & 100
-         Table.TSNorthPoiunts.Text = My.Settings.NName & " points " & ModSetUpVars.Points(ModSetUpVars.Players.North) & "/" & 100
+         Table.TSNorthPoints.Text = My.Settings.NName & " points " & ModSetUpVars.Points(ModSetUpVars.Players.North) & "/" & 100
          Table.TSEastPoints.Text = My.Settings.Ename & " points " & ModSetUpVars.Points(ModSetUpVars.Players.East) & "/" & 100
          Table.TSWestPoints.Text = My.Settings.Wname & " points " & ModSetUpVars.Points(ModSetUpVars.Players.West) & "/" & 100
 
          .LblSname.Text = My.Settings.PName
-         .LbNName.Text = My.Settings.NName
+         .LblNName.Text = My.Settings.NName
          .LblEName.Text = My.Settings.Ename
          .lblWname.Text = My.Settings.Wname
       End With
@@ -227,7 +227,7 @@ Module ModPublicFunctions
    Sub ShowScores()
       ' Display the scores in the relevant part of the program
       Table.TSPlayersPoints.Text = My.Settings.PName & " points " & ModSetUpVars.Points(ModSetUpVars.Players.South) & "/" & 100
-      Table.TSNorthPoiunts.Text = My.Settings.NName & " points " & ModSetUpVars.Points(ModSetUpVars.Players.North) & "/" & 100
+      Table.TSNorthPoints.Text = My.Settings.NName & " points " & ModSetUpVars.Points(ModSetUpVars.Players.North) & "/" & 100
       Table.TSEastPoints.Text = My.Settings.Ename & " points " & ModSetUpVars.Points(ModSetUpVars.Players.East) & "/" & 100
       Table.TSWestPoints.Text = My.Settings.Wname & " points " & ModSetUpVars.Points(ModSetUpVars.Players.West) & "/" & 100
    End Sub

@@ -35,19 +35,19 @@ Partial Class Table
         Me.EnterYourNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterWestNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterNorthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.EnterSouthNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EnterEastNameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ViewCardsPlayedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GameStatisticsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NumberWonLostToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DeleteStatisticsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.TSPlayersPoints = New System.Windows.Forms.ToolStripStatusLabel()
         Me.TSWestPoints = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.TSNorthPoiunts = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TSNorthPoints = New System.Windows.Forms.ToolStripStatusLabel()
         Me.TSEastPoints = New System.Windows.Forms.ToolStripStatusLabel()
         Me.LblSuit = New System.Windows.Forms.Label()
         Me.ImgSuits = New System.Windows.Forms.PictureBox()
-        Me.LbNName = New System.Windows.Forms.Label()
+        Me.LblNName = New System.Windows.Forms.Label()
         Me.lblWname = New System.Windows.Forms.Label()
         Me.LblEName = New System.Windows.Forms.Label()
         Me.LblSname = New System.Windows.Forms.Label()
@@ -79,7 +79,7 @@ Partial Class Table
         'MenuStrip1
         '
         Me.MenuStrip1.BackColor = System.Drawing.Color.Orange
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlayToolStripMenuItem, Me.HelpToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem1, Me.ViewCardsPlayedToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PlayToolStripMenuItem, Me.HelpToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem1, Me.GameStatisticsToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(9, 2, 0, 2)
@@ -125,7 +125,7 @@ Partial Class Table
         '
         'OptionsToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.EnterYourNameToolStripMenuItem, Me.EnterWestNameToolStripMenuItem, Me.EnterNorthNameToolStripMenuItem, Me.EnterSouthNameToolStripMenuItem})
+        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.EnterYourNameToolStripMenuItem, Me.EnterWestNameToolStripMenuItem, Me.EnterNorthNameToolStripMenuItem, Me.EnterEastNameToolStripMenuItem})
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
         Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(100, 20)
         Me.OptionsToolStripMenuItem.Text = "Change Names"
@@ -153,11 +153,11 @@ Partial Class Table
         Me.EnterNorthNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
         Me.EnterNorthNameToolStripMenuItem.Text = "Enter North Name"
         '
-        'EnterSouthNameToolStripMenuItem
+        'EnterEastNameToolStripMenuItem
         '
-        Me.EnterSouthNameToolStripMenuItem.Name = "EnterSouthNameToolStripMenuItem"
-        Me.EnterSouthNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
-        Me.EnterSouthNameToolStripMenuItem.Text = "Enter East Name"
+        Me.EnterEastNameToolStripMenuItem.Name = "EnterEastNameToolStripMenuItem"
+        Me.EnterEastNameToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
+        Me.EnterEastNameToolStripMenuItem.Text = "Enter East Name"
         '
         'AboutToolStripMenuItem1
         '
@@ -165,14 +165,14 @@ Partial Class Table
         Me.AboutToolStripMenuItem1.Size = New System.Drawing.Size(52, 20)
         Me.AboutToolStripMenuItem1.Text = "About"
         '
-        'ViewCardsPlayedToolStripMenuItem
+        'GameStatisticsToolStripMenuItem
         '
-        Me.ViewCardsPlayedToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NumberWonLostToolStripMenuItem, Me.DeleteStatisticsToolStripMenuItem})
-        Me.ViewCardsPlayedToolStripMenuItem.Name = "ViewCardsPlayedToolStripMenuItem"
-        Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeyDisplayString = "F4"
-        Me.ViewCardsPlayedToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
-        Me.ViewCardsPlayedToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
-        Me.ViewCardsPlayedToolStripMenuItem.Text = "Game Statistics"
+        Me.GameStatisticsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NumberWonLostToolStripMenuItem, Me.DeleteStatisticsToolStripMenuItem})
+        Me.GameStatisticsToolStripMenuItem.Name = "GameStatisticsToolStripMenuItem"
+        Me.GameStatisticsToolStripMenuItem.ShortcutKeyDisplayString = "F4"
+        Me.GameStatisticsToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F4
+        Me.GameStatisticsToolStripMenuItem.Size = New System.Drawing.Size(99, 20)
+        Me.GameStatisticsToolStripMenuItem.Text = "Game Statistics"
         '
         'NumberWonLostToolStripMenuItem
         '
@@ -190,7 +190,7 @@ Partial Class Table
         'StatusStrip1
         '
         Me.StatusStrip1.BackColor = System.Drawing.Color.Orange
-        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSPlayersPoints, Me.TSWestPoints, Me.TSNorthPoiunts, Me.TSEastPoints})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSPlayersPoints, Me.TSWestPoints, Me.TSNorthPoints, Me.TSEastPoints})
         Me.StatusStrip1.Location = New System.Drawing.Point(0, 537)
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Padding = New System.Windows.Forms.Padding(2, 0, 21, 0)
@@ -226,19 +226,19 @@ Partial Class Table
         Me.TSWestPoints.Text = "West's Points"
         Me.TSWestPoints.ToolTipText = "The number of points West is losing"
         '
-        'TSNorthPoiunts
+        'TSNorthPoints
         '
-        Me.TSNorthPoiunts.AutoToolTip = True
-        Me.TSNorthPoiunts.BackColor = System.Drawing.Color.Thistle
-        Me.TSNorthPoiunts.BorderSides = CType((((System.Windows.Forms.ToolStripStatusLabelBorderSides.Left Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Top) _
+        Me.TSNorthPoints.AutoToolTip = True
+        Me.TSNorthPoints.BackColor = System.Drawing.Color.Thistle
+        Me.TSNorthPoints.BorderSides = CType((((System.Windows.Forms.ToolStripStatusLabelBorderSides.Left Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Top) _
             Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Right) _
             Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Bottom), System.Windows.Forms.ToolStripStatusLabelBorderSides)
-        Me.TSNorthPoiunts.BorderStyle = System.Windows.Forms.Border3DStyle.RaisedOuter
-        Me.TSNorthPoiunts.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TSNorthPoiunts.Name = "TSNorthPoiunts"
-        Me.TSNorthPoiunts.Size = New System.Drawing.Size(89, 19)
-        Me.TSNorthPoiunts.Text = "North's Points"
-        Me.TSNorthPoiunts.ToolTipText = "The number of points North is losing"
+        Me.TSNorthPoints.BorderStyle = System.Windows.Forms.Border3DStyle.RaisedOuter
+        Me.TSNorthPoints.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TSNorthPoints.Name = "TSNorthPoints"
+        Me.TSNorthPoints.Size = New System.Drawing.Size(89, 19)
+        Me.TSNorthPoints.Text = "North's Points"
+        Me.TSNorthPoints.ToolTipText = "The number of points North is losing"
         '
         'TSEastPoints
         '
@@ -278,21 +278,21 @@ Partial Class Table
         Me.ImgSuits.TabIndex = 264
         Me.ImgSuits.TabStop = False
         '
-        'LbNName
+        'LblNName
         '
-        Me.LbNName.AutoSize = True
-        Me.LbNName.BackColor = System.Drawing.Color.Thistle
-        Me.LbNName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.LbNName.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LbNName.ForeColor = System.Drawing.Color.Black
-        Me.LbNName.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.LbNName.Location = New System.Drawing.Point(0, 24)
-        Me.LbNName.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.LbNName.Name = "LbNName"
-        Me.LbNName.Size = New System.Drawing.Size(50, 18)
-        Me.LbNName.TabIndex = 266
-        Me.LbNName.Text = "North"
-        Me.LbNName.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.LblNName.AutoSize = True
+        Me.LblNName.BackColor = System.Drawing.Color.Thistle
+        Me.LblNName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblNName.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblNName.ForeColor = System.Drawing.Color.Black
+        Me.LblNName.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.LblNName.Location = New System.Drawing.Point(0, 24)
+        Me.LblNName.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.LblNName.Name = "LblNName"
+        Me.LblNName.Size = New System.Drawing.Size(50, 18)
+        Me.LblNName.TabIndex = 266
+        Me.LblNName.Text = "North"
+        Me.LblNName.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'lblWname
         '
@@ -588,7 +588,7 @@ Partial Class Table
         Me.Controls.Add(Me.LblSname)
         Me.Controls.Add(Me.LblEName)
         Me.Controls.Add(Me.lblWname)
-        Me.Controls.Add(Me.LbNName)
+        Me.Controls.Add(Me.LblNName)
         Me.Controls.Add(Me.ImgSuits)
         Me.Controls.Add(Me.LblSuit)
         Me.Controls.Add(Me.StatusStrip1)
@@ -623,20 +623,20 @@ Partial Class Table
     Friend WithEvents EnterYourNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterWestNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EnterNorthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EnterSouthNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EnterEastNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewCardsPlayedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GameStatisticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NumberWonLostToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteStatisticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AgonyHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents TSPlayersPoints As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents TSWestPoints As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents TSNorthPoiunts As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TSNorthPoints As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents TSEastPoints As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents LblSuit As System.Windows.Forms.Label
     Friend WithEvents ImgSuits As System.Windows.Forms.PictureBox
-    Friend WithEvents LbNName As System.Windows.Forms.Label
+    Friend WithEvents LblNName As System.Windows.Forms.Label
     Friend WithEvents lblWname As System.Windows.Forms.Label
     Friend WithEvents LblEName As System.Windows.Forms.Label
     Friend WithEvents LblSname As System.Windows.Forms.Label

@@ -291,17 +291,14 @@ Public Class Table
                 retstr = InputBox(prmpt, ttle)
                 My.Settings.NName = retstr
                 My.Settings.Save()
-                LbNName.Text = My.Settings.NName
+                LblNName.Text = My.Settings.NName
             Case MsgBoxResult.No
                 ' Do nothing
         End Select
 
     End Sub
 
-    ''' <summary>
-    ''' Despite the item name, this sets the East seat's name and label.
-    ''' </summary>
-    Private Sub EnterSouthNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterSouthNameToolStripMenuItem.Click
+    Private Sub EnterEastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterEastNameToolStripMenuItem.Click
         Dim msg As String = ""
         Dim title As String = "Enter name of East player"
         msg = "If you wish to change the name of East player click Yes"

@@ -4,7 +4,7 @@ Public Class MenuTests
     <Test>
     Public Sub ChangeNamesSavesTheTypedNameAndShowsItOnTheSeat()
         Dim Items = {(Game.EnterYourNameToolStripMenuItem, "PName", Game.LblSname), (Game.EnterWestNameToolStripMenuItem, "Wname", Game.lblWname),
-                     (Game.EnterNorthNameToolStripMenuItem, "NName", Game.LbNName), (Game.EnterSouthNameToolStripMenuItem, "Ename", Game.LblEName)}
+                     (Game.EnterNorthNameToolStripMenuItem, "NName", Game.LblNName), (Game.EnterEastNameToolStripMenuItem, "Ename", Game.LblEName)}
         For Each Item In Items
             Answers.Enqueue({"Yes"})
             Answers.Enqueue({"OK", "Zed " & Item.Item2})

@@ -10,6 +10,6 @@ Public Class StartTest
             Assert.That(Cards(I).Position, Iz.EqualTo(Players.TheDeck))
             Assert.That(TheCards(I).Parent, Iz.SameAs(Game))
         Next
-        Assert.That({Game.LblSname.Text, Game.lblWname.Text, Game.LbNName.Text, Game.LblEName.Text}, Iz.EqualTo({Settings.PName, Settings.Wname, Settings.NName, Settings.Ename}))
+        Assert.That({Game.LblSname.Text, Game.lblWname.Text, Game.LblNName.Text, Game.LblEName.Text}, Iz.EqualTo({Settings.PName, Settings.Wname, Settings.NName, Settings.Ename}))
     End Sub
 End Class
