@@ -241,8 +241,8 @@ Module ModDealing
         ' cards and not one block
 
 
-        Dim Lft As Integer = 290
-        Dim Top As Integer = 13
+        Dim Top As Integer = 290
+        Dim Lft As Integer = 13
         Dim I As Integer
 
         'if all 30 turns added then the frmTable will freeze for small fraction at start of new hand.
@@ -254,13 +254,11 @@ Module ModDealing
             If Cards(I).Position = Players.TheDeck Then
                 TheCards(I).Image = My.Resources.CardBack
                 TheCards(I).Visible = True
-                ' Top feeds Left and Lft feeds Top here, so the stock starts at x 13, y 290.
-                TheCards(I).Left = Top
-                TheCards(I).Top = Lft
-                ' The integer casts round 13.52 up to 14 and 289.48 down to 289, so each stock
-                ' card sits exactly one pixel right of and one pixel above the previous one.
-                Top = CInt(Top + 0.52)
-                Lft = CInt(Lft - 0.52)
+                TheCards(I).Left = Lft
+                TheCards(I).Top = Top
+                ' Each stock card sits one pixel right of and above the previous one.
+                Lft += 1
+                Top -= 1
                 TheCards(I).BringToFront()
             End If
         Next

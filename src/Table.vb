@@ -29,22 +29,18 @@ Public Class Table
         DealCards()
     End Sub
     Public Sub SortPlacePack()
-        Dim locposX As Short = 200
-        Dim locposY As Short = 321
+        Dim locposY As Short = 200
+        Dim locposX As Short = 321
 
         For CardCount As Short = 1 To 52
 
             Card = New PictureBox
 
             Cards(CardCount).Position = Players.TheDeck
-            ' The names are crossed: locposY holds the X coordinate and locposX holds the Y
-            ' coordinate.
-            Card.Location = New Point(locposY, locposX)
-            ' Short plus 0.75 gives a Double, and CType rounds it back to a Short, so each card
-            ' moves exactly one pixel right and down. The first card sits at (321, 200) and the
-            ' 52nd at (372, 251).
-            locposY = CType(locposY + 0.75, Short)
-            locposX = CType(locposX + 0.75, Short)
+            Card.Location = New Point(locposX, locposY)
+            ' Each card sits one pixel right of and below the previous one.
+            locposX += 1
+            locposY += 1
             Card.Image = My.Resources.CardBack
             Card.BorderStyle = BorderStyle.None
             Card.Padding = New Padding(2, 2, 2, 2)
