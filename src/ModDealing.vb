@@ -269,11 +269,11 @@ Module ModDealing
 
     Public Sub DealCards()
         Dim i As Integer
-        Dim pl1 As Short
-        Dim pl2 As Short
-        Dim pl3 As Short
-        Dim pl4 As Short
-        Dim numpackets, dealnum As Byte
+        Dim pl1 As Players
+        Dim pl2 As Players
+        Dim pl3 As Players
+        Dim pl4 As Players
+        Dim dealnum As Byte
 
         ' This runs while GameStarted is still False on a new game's first deal, so scores reset only then;
         ' later deals keep Points.
@@ -294,50 +294,39 @@ Module ModDealing
         'this is just the dealing process
 
         Select Case Dealer
-            ' The four seat numbers rotate with the dealer, so each round of seven goes once round
+            ' The four seats rotate with the dealer, so each round of seven goes once round
             ' the table.
             Case Players.South
-                pl1 = 2
-                pl2 = 3
-                pl3 = 4
-                pl4 = 1
+                pl1 = Players.West
+                pl2 = Players.North
+                pl3 = Players.East
+                pl4 = Players.South
 
             Case Players.West
-                pl1 = 3
-                pl2 = 4
-                pl3 = 1
-                pl4 = 2
+                pl1 = Players.North
+                pl2 = Players.East
+                pl3 = Players.South
+                pl4 = Players.West
 
             Case Players.North
-                pl1 = 4
-                pl2 = 1
-                pl3 = 2
-                pl4 = 3
+                pl1 = Players.East
+                pl2 = Players.South
+                pl3 = Players.West
+                pl4 = Players.North
 
             Case Players.East
-                pl1 = 1
-                pl2 = 2
-                pl3 = 3
-                pl4 = 4
+                pl1 = Players.South
+                pl2 = Players.West
+                pl3 = Players.North
+                pl4 = Players.East
         End Select
-
-        numpackets = 1
-        dealnum = 1
 
         For dealnum = 1 To 7 '7 rounds each player has a card from the deck
 
-            numpackets = CByte(GetSingleCard())
-            MoveCards(pl1, numpackets)
-            numpackets += 1
-            numpackets = CByte(GetSingleCard())
-            MoveCards(pl2, numpackets)
-            numpackets += 1
-            numpackets = CByte(GetSingleCard())
-            MoveCards(pl3, numpackets)
-            numpackets += 1
-            numpackets = CByte(GetSingleCard())
-            MoveCards(pl4, numpackets)
-            numpackets += 1
+            MoveCards(pl1, GetSingleCard())
+            MoveCards(pl2, GetSingleCard())
+            MoveCards(pl3, GetSingleCard())
+            MoveCards(pl4, GetSingleCard())
 
 
         Next
@@ -376,7 +365,7 @@ Module ModDealing
 
         ' 52 cards less 28 dealt (7 to each of 4 seats) less 1 discard leaves 23 in stock.
         NumCardsLeft = 23
-        Table.LblDeck.Text = "Stock: " & CStr(NumCardsLeft)
+        Table.LblDeck.Text = "Stock: " & NumCardsLeft
         If Dealer = Players.East Then
             CurrentPlayer = Players.South
         ElseIf Dealer = Players.South Then
