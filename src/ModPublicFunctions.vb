@@ -371,7 +371,6 @@ Module ModPublicFunctions
       If ModSetUpVars.A9Played Then
          ModSetUpVars.A9Played = False
          WriteInfo(ModSetUpVars.CurrentPlayer, " 9 played - playing again")
-         ModSetUpVars.CurrentPlayer = ModSetUpVars.CurrentPlayer
          If ModSetUpVars.CurrentPlayer <> ModSetUpVars.Players.South Then
             WriteInfo(ModSetUpVars.CurrentPlayer, " is now playing")
             TakeTurn(ModSetUpVars.CurrentPlayer)
@@ -542,7 +541,6 @@ Module ModPublicFunctions
    ''' when nothing can be played.
    ''' </summary>
    Function VPAGOthers(ByVal Who As ModSetUpVars.Players) As Integer
-      Dim HighSeven As Integer = 0
       Dim thiscard As Integer = 0
 
 
@@ -621,8 +619,7 @@ Module ModPublicFunctions
       ModSetUpVars.PauseIt()
       ModSetUpVars.DelayMS = My.Settings.Speed
 
-      ' HighSeven is never changed, so this returns 0.
-      Return HighSeven ' Did not find a card to play
+      Return 0 ' Did not find a card to play
    End Function
 
    Sub MoveCardFromStock(ByVal Who As ModSetUpVars.Players, ByVal TheCard As Integer)

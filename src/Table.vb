@@ -110,9 +110,8 @@ Public Class Table
         SortPlacePack()
 
         PlayShuffle()
-        ' Rnd with a positive argument returns the next number in [0, 1), so this gives 1 to 4,
-        ' one of the four seats.
-        Dealer = CType(Int(Rnd(3) * 4) + 1, Players)
+        ' Int(Rnd() * 4) + 1 gives 1 to 4, one of the four seats.
+        Dealer = CType(Int(Rnd() * 4) + 1, Players)
         ' The dealer is never left as TheDeck; that value becomes West.
         If Dealer = Players.TheDeck Then Dealer = Players.West
         DelayMS = My.Settings.Speed
